@@ -115,8 +115,8 @@ Public Class Einstellungen
 
     Private Sub FarbwahlUhrrand()
         Dim MyColorDialog As New ColorDialog
-        ' The clock timer stays off while the dialog is open and is switched on again only after a
-        ' colour is saved.
+        ' The clock timer stays off while the dialog is open and runs again once it closes, with
+        ' OK or Cancel.
         My.Forms.AnalogUhr.Timer1.Enabled = False
         ' Einstellen der Optionen
         MyColorDialog.AllowFullOpen = True                       ' Dialogfeld ermöglicht auch die Definition von Farbe
@@ -129,8 +129,8 @@ Public Class Einstellungen
         If (MyColorDialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
             My.Settings.FarbeRand = MyColorDialog.Color.ToArgb         ' Color Variable speichern
             My.Settings.Save()          ' Save All Settings
-            My.Forms.AnalogUhr.Timer1.Enabled = True
         End If
+        My.Forms.AnalogUhr.Timer1.Enabled = True
         CckBUhrrand.Checked = False
     End Sub
 

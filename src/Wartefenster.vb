@@ -1,0 +1,3 @@
+Public Class Wartefenster
+
+End Class
