@@ -1,9 +1,29 @@
 Public Class AnalogUhr
 
     Private Sub AnalogUhr_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Beim ersten Start wird die Sprache gewählt, bevor die Uhr erscheint.
+        If My.Settings.Sprachwahl = "" Then Sprachwahl.ShowDialog()
         ' Um das Zifferblatt herum zeigt PictureBox1 die gespeicherte Hintergrundfarbe.
         PictureBox1.BackColor = Color.FromArgb(CInt(My.Settings.FarbeHintergrund))
         UhrZeichnen()
+    End Sub
+
+    Private Sub AnalogUhr_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ' Das Wartefenster der Sprachwahl schließt, sobald die Uhr zu sehen ist.
+        If Wartefenster.Visible Then Wartefenster.Close()
+    End Sub
+
+    Private Sub EinstellungenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinstellungenToolStripMenuItem.Click
+        ' Nur ein Einstellungsfenster: ein offenes wird nach vorn geholt.
+        If _Einstellungen Is Nothing Then _Einstellungen = New Einstellungen
+        _Einstellungen.Show()
+        _Einstellungen.BringToFront()
+    End Sub
+
+    Private Sub AusToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AusToolStripMenuItem.Click
+        ' Das Einstellungsfenster hat keine Schaltflächen zum Schließen; Einstellungen_FormClosing
+        ' setzt _Einstellungen wieder auf Nothing.
+        If _Einstellungen IsNot Nothing Then _Einstellungen.Close()
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick

@@ -8,23 +8,50 @@ Imports System.Reflection
 ''' </summary>
 Module Hilfen
 
+    ' Der erste Fehler des laufenden Tests, auch aus einem Zeitgeber.
+    Private Fehler As Exception
+
     Sub ImEigenenThread(ByVal Ablauf As Action)
-        Dim Fehler As Exception = Nothing
+        Fehler = Nothing
         Dim Faden As New Threading.Thread(Sub()
             Try
                 Ablauf()
             Catch ex As Exception
-                Fehler = ex
+                If Fehler Is Nothing Then Fehler = ex
             Finally
-                For Each Fenster As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    Fenster.Close()
-                Next
+                AlleFensterSchliessen()
             End Try
         End Sub)
         Faden.SetApartmentState(Threading.ApartmentState.STA)
+        Faden.IsBackground = True
         Faden.Start()
-        Faden.Join()
+        If Not Faden.Join(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("Der Test hängt in einem offenen Fenster.")
         If Fehler IsNot Nothing Then Throw New Exception(Fehler.Message, Fehler)
+    End Sub
+
+    Private Sub AlleFensterSchliessen()
+        For Each Fenster As Form In Application.OpenForms.Cast(Of Form).ToList()
+            Fenster.Close()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Ruft Handeln aus einem Zeitgeber, sobald Bedingung gilt, auch während ein modales Fenster
+    ''' offen ist. Schlägt Handeln fehl, schließen alle Fenster, damit der Test endet.
+    ''' </summary>
+    Sub Sobald(ByVal Bedingung As Func(Of Boolean), ByVal Handeln As Action)
+        Dim Wecker As New Timer With {.Interval = 50}
+        AddHandler Wecker.Tick, Sub()
+            If Not Bedingung() Then Return
+            Wecker.Stop()
+            Try
+                Handeln()
+            Catch ex As Exception
+                If Fehler Is Nothing Then Fehler = ex
+                AlleFensterSchliessen()
+            End Try
+        End Sub
+        Wecker.Start()
     End Sub
 
     ''' <summary>Setzt bekannte Einstellungen, wie nach einer ersten Wahl der Sprache.</summary>
@@ -38,31 +65,28 @@ Module Hilfen
         End With
     End Sub
 
-    ''' <summary>Startet das Programm über My.Application und ruft Pruefen, sobald sein Hauptfenster zu sehen ist.</summary>
+    ''' <summary>
+    ''' Startet das Programm über My.Application und ruft Pruefen mit seinem Hauptfenster, sobald
+    ''' die Uhr gezeigt ist (nach ihrem eigenen Shown).
+    ''' </summary>
     Sub ProgrammStarten(ByVal Pruefen As Action(Of Form))
-        Dim Fehler As Exception = Nothing
-        Dim Wecker As New Timer With {.Interval = 50}
-        AddHandler Wecker.Tick, Sub()
-            Dim Hauptfenster = AnalogUhr.My.Application.ApplicationContext.MainForm
-            If Hauptfenster Is Nothing OrElse Not Hauptfenster.Visible Then Return
-            Wecker.Stop()
-            Try
-                Pruefen(Hauptfenster)
-            Catch ex As Exception
-                Fehler = ex
-            End Try
-            Hauptfenster.Close()
-        End Sub
-        Wecker.Start()
+        Dim Uhr = AnalogUhr.My.Forms.AnalogUhr
+        AddHandler Uhr.Shown, Sub() Sobald(Function() True, Sub()
+            Pruefen(AnalogUhr.My.Application.ApplicationContext.MainForm)
+            Uhr.Close()
+        End Sub)
         AnalogUhr.My.Application.Run(New String() {})
-        If Fehler IsNot Nothing Then Throw New Exception(Fehler.Message, Fehler)
     End Sub
 
-    ''' <summary>Zeigt die Uhr und öffnet darüber das Einstellungsfenster.</summary>
+    ''' <summary>Wählt einen Punkt aus dem Kontextmenü der Uhr, wie mit der rechten Maustaste.</summary>
+    Sub Menuepunkt(ByVal Text As String)
+        AnalogUhr.My.Forms.AnalogUhr.PictureBox1.ContextMenuStrip.Items.Cast(Of ToolStripItem).First(Function(p) p.Text = Text).PerformClick()
+    End Sub
+
+    ''' <summary>Zeigt die Uhr und öffnet über ihr Menü das Einstellungsfenster.</summary>
     Function EinstellungenOeffnen() As AnalogUhr.Einstellungen
         AnalogUhr.My.Forms.AnalogUhr.Show()
-        AnalogUhr._Einstellungen = New AnalogUhr.Einstellungen
-        AnalogUhr._Einstellungen.Show()
+        Menuepunkt("Einstellungen")
         Return AnalogUhr._Einstellungen
     End Function
 
@@ -83,15 +107,11 @@ Module Hilfen
     ''' Abbrechen, wenn Farbe Nothing ist.
     ''' </summary>
     Sub FarbauswahlBeantworten(ByVal Farbe As Color?)
-        Dim Wecker As New Timer With {.Interval = 50}
-        AddHandler Wecker.Tick, Sub()
-            Dim Dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Controls.OfType(Of Button).Any(Function(k) k.Text = "OK"))
-            If Dialog Is Nothing Then Return
-            Wecker.Stop()
-            If Farbe.HasValue Then Dialog.Controls.OfType(Of Panel).Last().BackColor = Farbe.Value
-            Dialog.Controls.OfType(Of Button).First(Function(k) k.Text = If(Farbe.HasValue, "OK", "Cancel")).PerformClick()
-        End Sub
-        Wecker.Start()
+        Dim Dialog As Func(Of Form) = Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Controls.OfType(Of Button).Any(Function(k) k.Text = "OK"))
+        Sobald(Function() Dialog() IsNot Nothing, Sub()
+            If Farbe.HasValue Then Dialog().Controls.OfType(Of Panel).Last().BackColor = Farbe.Value
+            Dialog().Controls.OfType(Of Button).First(Function(k) k.Text = If(Farbe.HasValue, "OK", "Cancel")).PerformClick()
+        End Sub)
     End Sub
 
     ''' <summary>Die Farben der mittleren Bildzeile der Uhr, von links nach rechts.</summary>
