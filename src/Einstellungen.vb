@@ -110,6 +110,8 @@ Public Class Einstellungen
             CkBFarbverlauf.Checked = True : CkBFarbverlauf.Text = "aktiviert"
             CckBHintergrund.Checked = False
             TmrHintergrund1.Enabled = True
+            My.Settings.Farbverlauf = True
+            My.Settings.Save()
         End If
     End Sub
 
@@ -262,7 +264,7 @@ Public Class Einstellungen
     ''' </summary>
     Private Sub CkBFarbverlauf_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CkBFarbverlauf.CheckedChanged
         If sender.checked = True Then
-            TmrHintergrund2.Enabled = Not TmrHintergrund2.Enabled
+            TmrHintergrund2.Enabled = False
             If TmrHintergrund1.Enabled Then
                 TmrHintergrund1.Enabled = False
                 TmrHintergrund2.Enabled = True

@@ -83,6 +83,7 @@ Public Class EinstellungenTests
             Klicken(Fenster.CkBFarbverlauf)
             Assert.Equal("aktiviert", Fenster.CkBFarbverlauf.Text)
             Assert.True(Fenster.TmrHintergrund1.Enabled)
+            Assert.False(Fenster.TmrHintergrund2.Enabled)
             Assert.True(AnalogUhr.My.Settings.Farbverlauf)
 
             Fenster.Close()
@@ -90,6 +91,7 @@ Public Class EinstellungenTests
             Assert.True(Fenster.CkBFarbverlauf.Checked)
             Assert.Equal("aktiviert", Fenster.CkBFarbverlauf.Text)
             Assert.True(Fenster.TmrHintergrund1.Enabled)
+            Assert.False(Fenster.TmrHintergrund2.Enabled)
             Klicken(Fenster.CkBFarbverlauf)
             Assert.Equal("deaktiviert", Fenster.CkBFarbverlauf.Text)
             Assert.False(Fenster.TmrHintergrund1.Enabled Or Fenster.TmrHintergrund2.Enabled)
