@@ -19,14 +19,15 @@ Public Class Einstellungen
     End Sub
 
     ''' <summary>
-    ''' p3 counts ticks for TmrHintergrund1; p1, p2, p4 and p5 hold the channels drawn by
-    ''' TmrHintergrund2.
+    ''' Verlaufsschritt counts ticks for TmrHintergrund1; Zufallsschritt, ZufallRot, ZufallGruen
+    ''' and ZufallBlau hold the values drawn by TmrHintergrund2.
     ''' </summary>
-    Dim p1, p2, p3, p4, p5 As Integer
+    Dim Zufallsschritt, ZufallRot, Verlaufsschritt, ZufallGruen, ZufallBlau As Integer
 
    ''' <summary>
-   ''' Steps the background through colours. p3 climbs by 10 per tick, so red drops by 5 every 24 or
-   ''' 25 ticks: the first pass from 0 passes 240 on tick 25, later passes from 1 on tick 24.
+   ''' Steps the background through colours. Verlaufsschritt climbs by 10 per tick, so red drops by
+   ''' 5 every 24 or 25 ticks: the first pass from 0 passes 240 on tick 25, later passes from 1 on
+   ''' tick 24.
    ''' </summary>
    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TmrHintergrund1.Tick
         ' Static values survive between ticks and across stop and start, so the cycle resumes
@@ -34,9 +35,9 @@ Public Class Einstellungen
         Static rotWert As Integer = 155
         Static gruenWert As Integer = 155
         Static blauWert As Integer = 55
-        p3 += 10
-        If p3 > 240 Then
-            p3 = 1
+        Verlaufsschritt += 10
+        If Verlaufsschritt > 240 Then
+            Verlaufsschritt = 1
             rotWert = rotWert - 5
             ' Each channel wraps to 255 below zero, so every value stays in 0..255 for FromArgb.
             If rotWert < 0 Then
@@ -201,41 +202,41 @@ Public Class Einstellungen
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmrHintergrund2.Tick
-        Dim r4, r5 As Integer
-        r4 = 255
-        r5 = 0
+        Dim Obergrenze, Untergrenze As Integer
+        Obergrenze = 255
+        Untergrenze = 0
         Randomize()
         ' Rnd is in [0,1), so 256 * Rnd truncated gives 0..255.
-        p1 = CInt(Int((r4 - r5 + 1) * Rnd() + r5))
+        Zufallsschritt = CInt(Int((Obergrenze - Untergrenze + 1) * Rnd() + Untergrenze))
         Randomize()
-        p2 = CInt(Int((r4 - r5 + 1) * Rnd() + r5))
+        ZufallRot = CInt(Int((Obergrenze - Untergrenze + 1) * Rnd() + Untergrenze))
         Randomize()
-        p4 = CInt(Int((r4 - r5 + 1) * Rnd() + r5))
+        ZufallGruen = CInt(Int((Obergrenze - Untergrenze + 1) * Rnd() + Untergrenze))
         Randomize()
-        p5 = CInt(Int((r4 - r5 + 1) * Rnd() + r5))
+        ZufallBlau = CInt(Int((Obergrenze - Untergrenze + 1) * Rnd() + Untergrenze))
 
-        ' p1 is 0..255, so this step only fires for draws of 231 or more; p2 drops at most to -5,
-        ' which wraps to 255.
-        p1 = p1 + 10
-        If p1 > 240 Then
-            p1 = 1
-            p2 = p2 - 5
-            If p2 < 0 Then
-                p2 = 255
-                p4 = p4 - 5
-                If p4 < 0 Then
-                    p4 = 255
-                    p5 = p5 - 5
-                    If p5 < 0 Then
-                        p2 = 255
-                        p4 = 0
-                        p5 = 255
+        ' Zufallsschritt is 0..255, so this step only fires for draws of 231 or more; ZufallRot
+        ' drops at most to -5, which wraps to 255.
+        Zufallsschritt = Zufallsschritt + 10
+        If Zufallsschritt > 240 Then
+            Zufallsschritt = 1
+            ZufallRot = ZufallRot - 5
+            If ZufallRot < 0 Then
+                ZufallRot = 255
+                ZufallGruen = ZufallGruen - 5
+                If ZufallGruen < 0 Then
+                    ZufallGruen = 255
+                    ZufallBlau = ZufallBlau - 5
+                    If ZufallBlau < 0 Then
+                        ZufallRot = 255
+                        ZufallGruen = 0
+                        ZufallBlau = 255
                     End If
                 End If
             End If
         End If
 
-        My.Forms.AnalogUhr.PictureBox1.BackColor = Color.FromArgb(255, p2, p4, p5)
+        My.Forms.AnalogUhr.PictureBox1.BackColor = Color.FromArgb(255, ZufallRot, ZufallGruen, ZufallBlau)
     End Sub
 
     Private Sub LabelFarbwechselHidden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelFarbwechselHidden.Click
