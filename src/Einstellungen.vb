@@ -29,7 +29,7 @@ Public Class Einstellungen
    ''' 5 every 24 or 25 ticks: the first pass from 0 passes 240 on tick 25, later passes from 1 on
    ''' tick 24.
    ''' </summary>
-   Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TmrHintergrund1.Tick
+   Private Sub TmrHintergrund1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TmrHintergrund1.Tick
         ' Static values survive between ticks and across stop and start, so the cycle resumes
         ' where it paused.
         Static rotWert As Integer = 155
@@ -201,7 +201,7 @@ Public Class Einstellungen
 
     End Sub
 
-    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmrHintergrund2.Tick
+    Private Sub TmrHintergrund2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TmrHintergrund2.Tick
         Dim Obergrenze, Untergrenze As Integer
         Obergrenze = 255
         Untergrenze = 0
@@ -250,7 +250,7 @@ Public Class Einstellungen
     End Sub
 
     ' Autostart setzen
-    Private Sub CheckBoxAutostart_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChbxAutostart.CheckedChanged
+    Private Sub ChbxAutostart_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChbxAutostart.CheckedChanged
         ' sender is Object, so Checked is looked up at run time.
         If sender.checked = True Then
             Autostart_setzen(Application.ProductName, Application.ExecutablePath)
