@@ -4,7 +4,7 @@ Public Class AnalogUhr
         ' Beim ersten Start wird die Sprache gewählt, bevor die Uhr erscheint.
         If My.Settings.Sprachwahl = "" Then Sprachwahl.ShowDialog()
         ' Um das Zifferblatt herum zeigt PictureBox1 die gespeicherte Hintergrundfarbe.
-        PictureBox1.BackColor = Color.FromArgb(CInt(My.Settings.FarbeHintergrund))
+        PictureBox1.BackColor = Color.FromArgb(My.Settings.FarbeHintergrund)
         UhrZeichnen()
     End Sub
 
@@ -41,10 +41,10 @@ Public Class AnalogUhr
         Using g As Graphics = Graphics.FromImage(Bild)
             g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
             g.TranslateTransform(Bild.Width / 2.0F, Bild.Height / 2.0F)
-            Using Pinsel As New SolidBrush(Color.FromArgb(CInt(My.Settings.FarbeZifferblatt)))
+            Using Pinsel As New SolidBrush(Color.FromArgb(My.Settings.FarbeZifferblatt))
                 g.FillEllipse(Pinsel, -Radius, -Radius, 2 * Radius, 2 * Radius)
             End Using
-            Using Stift As New Pen(Color.FromArgb(CInt(My.Settings.FarbeRand)), 6)
+            Using Stift As New Pen(Color.FromArgb(My.Settings.FarbeRand), 6)
                 g.DrawEllipse(Stift, -Radius, -Radius, 2 * Radius, 2 * Radius)
             End Using
             For Stunde As Integer = 0 To 11

@@ -102,7 +102,7 @@ Public Class Einstellungen
             ' The check boxes act as buttons: they are cleared after use so the next click checks
             ' them and opens the dialog again.
             CckBHintergrund.Checked = False
-            ' Stored with ToArgb so Color.FromArgb(CInt(...)) restores it, alpha included.
+            ' Stored with ToArgb so Color.FromArgb(...) restores it, alpha included.
             My.Settings.FarbeHintergrund = MyColorDialog.Color.ToArgb  ' Color Variable speichern
             My.Settings.Save()                               ' Save All Settings
         Else
@@ -160,7 +160,7 @@ Public Class Einstellungen
         If CckBHintergrund.Checked = True Then
             ' Shows the saved colour before the dialog opens, so the background no longer follows
             ' the colour cycle.
-            My.Forms.AnalogUhr.PictureBox1.BackColor = Color.FromArgb(CInt(My.Settings.FarbeHintergrund))
+            My.Forms.AnalogUhr.PictureBox1.BackColor = Color.FromArgb(My.Settings.FarbeHintergrund)
             CkBFarbverlauf.Text = "deaktiviert"
             ' Raises CheckedChanged, which turns off both background timers.
             CkBFarbverlauf.Checked = False
@@ -185,9 +185,9 @@ Public Class Einstellungen
     ''' timers have already been switched there.
     ''' </summary>
     Private Sub CkBFarbverlauf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CkBFarbverlauf.Click
-        If Not (CkBFarbverlauf.Checked = True) Then
+        If CkBFarbverlauf.Checked = False Then
             TmrHintergrund1.Stop()
-            My.Forms.AnalogUhr.PictureBox1.BackColor = Color.FromArgb(CInt(My.Settings.FarbeHintergrund))
+            My.Forms.AnalogUhr.PictureBox1.BackColor = Color.FromArgb(My.Settings.FarbeHintergrund)
             CkBFarbverlauf.Text = "deaktiviert"
             My.Settings.Farbverlauf = False
             My.Settings.Save()
