@@ -5,9 +5,9 @@ Module Allgemein
     ''' </summary>
     Public _Einstellungen As Einstellungen
 
-    ' Text des Wartefensters nach der Sprachwahl: msg1a deutsch, msg1b englisch.
-    Public Const msg1a As String = "Die Uhr wird gestartet, bitte warten ..."
-    Public Const msg1b As String = "The clock is starting, please wait ..."
+    ' Text des Wartefensters nach der Sprachwahl.
+    Public Const WartetextDeutsch As String = "Die Uhr wird gestartet, bitte warten ..."
+    Public Const WartetextEnglisch As String = "The clock is starting, please wait ..."
 
     ' Autostart-Einträge des Benutzers: Wert Name = Pfad unter HKEY_CURRENT_USER.
     Private Const RunSchluessel As String = "Software\Microsoft\Windows\CurrentVersion\Run"

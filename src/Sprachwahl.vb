@@ -3,9 +3,8 @@ Public Class Sprachwahl
     Private Sub BtnForward_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnForward.Click
 
         With Wartefenster
-            If My.Settings.Sprachwahl = "D" Then .Label1.Text = msg1a
-            If My.Settings.Sprachwahl = "E" Then .Label1.Text = msg1b
-            ' Label width plus 40, e.g. 300 gives 340.
+            If My.Settings.Sprachwahl = "D" Then .Label1.Text = WartetextDeutsch
+            If My.Settings.Sprachwahl = "E" Then .Label1.Text = WartetextEnglisch
             .Width = Wartefenster.Label1.Width + 40
             .StartPosition = FormStartPosition.CenterScreen
             .Show()

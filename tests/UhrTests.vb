@@ -39,7 +39,7 @@ Public Class UhrTests
                 Dialog.BtnForward.PerformClick()
                 Warten = AnalogUhr.My.Forms.Wartefenster
                 Assert.True(Warten.Visible)
-                Assert.Equal(AnalogUhr.msg1b, Warten.Label1.Text)
+                Assert.Equal(AnalogUhr.WartetextEnglisch, Warten.Label1.Text)
                 Assert.Equal(Warten.Label1.Width + 40, Warten.Width)
             End Sub)
             ProgrammStarten(Sub(Hauptfenster)
